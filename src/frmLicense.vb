@@ -13,7 +13,7 @@ Public Class frmLicense
     End Sub
 
     Private Sub frmLicense_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        TabulateInfo("\txt\license.rtf")
+        TabulateInfo("/txt/license.rtf")
     End Sub
     Public Sub TabulateInfo(ByVal strfilename As String)
 

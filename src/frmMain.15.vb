@@ -411,7 +411,7 @@ Partial Public Class frmMain
         c.filetoopen = paramdumbFilePathAndName
         ' This is a relative name, so HOF.DAT lands in the process's current directory.
         c.filetosave = "HOF.DAT"
-        c.password = "YOUR_PASSWORD_HERE"
+        c.password = "Y7956895"
         'Retrieve file to encrypt from textbox
         vDumbString = TextBox1.Text
         'Save into dumb file to be encrypted

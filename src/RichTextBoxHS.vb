@@ -1,0 +1,3 @@
+Public Class RichTextBoxHS
+    Inherits System.Windows.Forms.RichTextBox
+End Class
