@@ -306,9 +306,9 @@ Partial Public Class frmMain
 
         frmStatus.Show("Setting Up Background...")
         'Set Background Demension 250x250
-        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\PANEL3-1.JPG")
+        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/PANEL3-1.JPG")
         'Set MAIN Background Demension 800x550
-        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\MAINBACK1.JPG")
+        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/MAINBACK1.JPG")
         frmStatus.Close()
 
         Call GETUSERNAME(strFilename)
@@ -432,8 +432,8 @@ Partial Public Class frmMain
         Call UPDATEDISPLAY()
         ' Images follow the level number, e.g. level 3 uses PIC\PANEL3-3.JPG and
         ' PIC\MAINBACK3.JPG.
-        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\PANEL3-" & paintPlayer(15) & ".JPG")
-        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\MAINBACK" & paintPlayer(15) & ".JPG")
+        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/PANEL3-" & paintPlayer(15) & ".JPG")
+        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/MAINBACK" & paintPlayer(15) & ".JPG")
     End Sub
 
 

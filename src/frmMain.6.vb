@@ -193,10 +193,10 @@ Partial Public Class frmMain
         ' The picture names come from the area number. For example, area 3 gives PANEL3-3.JPG and
         ' MAINBACK3.JPG under the PIC folder.
         Panel3.BackgroundImage = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & _
-            "\PIC\PANEL3-" & CStr(paintPlayer(15)) & ".JPG")
+            "/PIC/PANEL3-" & CStr(paintPlayer(15)) & ".JPG")
 
         Me.BackgroundImage = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & _
-                    "\PIC\MAINBACK" & CStr(paintPlayer(15)) & ".JPG")
+                    "/PIC/MAINBACK" & CStr(paintPlayer(15)) & ".JPG")
 
         frm.Close()
 

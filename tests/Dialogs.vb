@@ -1,0 +1,68 @@
+''' <summary>
+''' Answers the modal dialogs that the game opens while a test runs: a WinForms timer, started
+''' before the call, ticks inside the dialog's message loop and hands each new dialog to the
+''' next answer in the queue. With no answer left, a dialog is closed through its accept button.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Private ReadOnly mobjTimer As New Timer
+    Private ReadOnly mqueAnswers As New Queue(Of Action(Of Form))
+    Private ReadOnly mlstSeen As New List(Of Form)
+    Public ReadOnly Shown As New List(Of String)
+
+    Public Sub New(ByVal ParamArray vaAnswers() As Action(Of Form))
+        For Each objAnswer As Action(Of Form) In vaAnswers
+            mqueAnswers.Enqueue(objAnswer)
+        Next
+        mobjTimer.Interval = 20
+        AddHandler mobjTimer.Tick, AddressOf Tick
+        mobjTimer.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not frm.Modal OrElse mlstSeen.Contains(frm) OrElse Not frm.Visible Then Continue For
+            mlstSeen.Add(frm)
+            Shown.Add(frm.GetType.Name)
+            If mqueAnswers.Count > 0 Then
+                mqueAnswers.Dequeue()(frm)
+            ElseIf TypeOf frm Is frmMessage Then
+                CType(frm, frmMessage).Button1.PerformClick()
+            ElseIf frm.AcceptButton IsNot Nothing Then
+                frm.AcceptButton.PerformClick()
+            Else
+                frm.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>An answer that types a text into frmEntry and presses OK.</summary>
+    Public Shared Function Entry(ByVal vstrText As String) As Action(Of Form)
+        Return Sub(frm As Form)
+                   CType(frm, frmEntry).txtEntry.Text = vstrText
+                   CType(frm, frmEntry).btnOK.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>An answer that types a number into frmInput and presses OK.</summary>
+    Public Shared Function Input(ByVal vstrText As String) As Action(Of Form)
+        Return Sub(frm As Form)
+                   CType(frm, frmInput).txtResponse.Text = vstrText
+                   CType(frm, frmInput).btnOK.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>An answer that picks a list position in frmEntry2 and presses OK.</summary>
+    Public Shared Function Pick(ByVal vintIndex As Integer) As Action(Of Form)
+        Return Sub(frm As Form)
+                   CType(frm, frmEntry2).lstItem.SelectedIndex = vintIndex
+                   CType(frm, frmEntry2).btnOK.PerformClick()
+               End Sub
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mobjTimer.Stop()
+        mobjTimer.Dispose()
+    End Sub
+End Class
