@@ -145,7 +145,7 @@ Public Class frmBattle
 
                 If intResponse = 0 Or paintMon(paintPlayer(15), paintPlayer(14), intResponse) = 0 Then
                     pstrBattle &= pstrPlayername & " decided not to attack anyone now..." & vbCrLf
-                    Me.Dispose()
+                    Me.DialogResult = DialogResult.Cancel
                     Exit Sub
                 Else
                     mintMonSelected = intResponse
@@ -410,7 +410,7 @@ Public Class frmBattle
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -747,7 +747,7 @@ Public Class frmBattle
         End If
         If e.KeyCode = Keys.E Or e.KeyCode = Keys.Escape Then
             If btnExit.Enabled Then
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub

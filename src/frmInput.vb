@@ -32,7 +32,7 @@ Public Class frmInput
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         pstrResponse = "0"
-        Dispose()
+        Close()
     End Sub
     Public Sub BUTTONOK()
 
@@ -41,7 +41,7 @@ Public Class frmInput
 
         If mblnOut = True Then
             pstrResponse = txtResponse.Text
-            Dispose()
+            Close()
         Else
             txtResponse.Focus()
         End If
@@ -67,7 +67,7 @@ Public Class frmInput
         If e.KeyCode = Keys.Enter Then BUTTONOK()
         If e.KeyCode = Keys.Escape Then
             pstrResponse = "0"
-            Dispose()
+            Close()
         End If
     End Sub
 

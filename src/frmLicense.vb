@@ -28,7 +28,7 @@ Public Class frmLicense
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dispose()
+        Close()
     End Sub
 
 End Class

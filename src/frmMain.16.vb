@@ -83,6 +83,7 @@ Partial Public Class frmMain
                 pstrDisplay = "As you walk towards the endless field, you find that the environment surrounding you changes gradually..." & vbNewLine
                 pstrDisplay += "You found yourself in a small hut! Wow, this seems like a transporter." & vbNewLine
                 paintPlayer(14) = 50
+                mblnNewRoom = True
                 pblnUpdate = True
             Case Is >= 200
                 pstrDisplay = "You cannot go that way!"

@@ -142,7 +142,7 @@ Partial Public Class frmMain
 					If paintPlayer(14) = 50 Then
 						' Both ends of the trapdoor link are written together so it reads the same
 						' from room 50 and room 59. Opening writes 25 to both ends; CLOSEOBJ
-						' writes 26 to both.
+						' writes 24 to both.
 						paintDOWN(1, 50) = 25
 						paintUP(1, 59) = 25
 					End If
@@ -159,6 +159,8 @@ Partial Public Class frmMain
 					Call SOUND.WAV("OpenDoorW", 0)
 					' Room 61 description 549 pairs with 548 set on closing item 28.
 					If paintPlayer(14) = 61 Then paintRoomDesc2(1, 61) = 549
+					REPLACEDOOR(28)
+					blnDone = True
 			End Select
 		End If
 		
@@ -510,9 +512,9 @@ Partial Public Class frmMain
 					txtEvent.Text = txtEvent.Text & "You close the trapdoor..." & vbCrLf
 					Call SOUND.WAV("CloseDoorW", 0)
 					If paintPlayer(14) = 50 Then
-						' Both ends of the link get 26, keeping room 50 and room 59 in step.
-						paintDOWN(1, 50) = 26
-						paintUP(1, 59) = 26
+						' Both ends of the link get 24, keeping room 50 and room 59 in step.
+						paintDOWN(1, 50) = 24
+						paintUP(1, 59) = 24
 					End If
 					
 					
@@ -526,6 +528,7 @@ Partial Public Class frmMain
 					txtEvent.Text = txtEvent.Text & "You close the wood door..." & vbCrLf
 					Call SOUND.WAV("CloseDoorW", 0)
 					If paintPlayer(14) = 61 Then paintRoomDesc2(1, 61) = 548
+					REPLACEDOOR(29)
 					
 					
 			End Select

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Answers the modal dialogs that the game opens while a test runs: a WinForms timer, started
 ''' before the call, ticks inside the dialog's message loop and hands each new dialog to the
-''' next answer in the queue. With no answer left, a dialog is closed through its accept button.
+''' next answer in the queue; messages are read and battles played to their end. With no answer
+''' left, a dialog is closed through its accept button.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
@@ -22,13 +23,21 @@ Public Class Dialogs
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ' A battle plays on: its rounds are hurried, and it is left once it has ended.
+            If TypeOf frm Is frmBattle AndAlso mlstSeen.Contains(frm) Then
+                Dim frmFight As frmBattle = CType(frm, frmBattle)
+                If frmFight.btnExit.Enabled Then frmFight.btnExit.PerformClick() Else frmFight.Timer1.Interval = 1
+                Continue For
+            End If
             If Not frm.Modal OrElse mlstSeen.Contains(frm) OrElse Not frm.Visible Then Continue For
             mlstSeen.Add(frm)
             Shown.Add(frm.GetType.Name)
-            If mqueAnswers.Count > 0 Then
-                mqueAnswers.Dequeue()(frm)
+            If TypeOf frm Is frmBattle Then
+                Continue For
             ElseIf TypeOf frm Is frmMessage Then
                 CType(frm, frmMessage).Button1.PerformClick()
+            ElseIf mqueAnswers.Count > 0 Then
+                mqueAnswers.Dequeue()(frm)
             ElseIf frm.AcceptButton IsNot Nothing Then
                 frm.AcceptButton.PerformClick()
             Else
@@ -36,6 +45,13 @@ Public Class Dialogs
             End If
         Next
     End Sub
+
+    ''' <summary>An answer that presses a title button: 1 New Game, 2 Load Game.</summary>
+    Public Shared Function Title(ByVal vintChoice As Integer) As Action(Of Form)
+        Return Sub(frm As Form)
+                   If vintChoice = 1 Then CType(frm, frmTitle).btnNewGame.PerformClick() Else CType(frm, frmTitle).btnLoadGame.PerformClick()
+               End Sub
+    End Function
 
     ''' <summary>An answer that types a text into frmEntry and presses OK.</summary>
     Public Shared Function Entry(ByVal vstrText As String) As Action(Of Form)

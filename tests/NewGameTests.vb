@@ -2,14 +2,11 @@ Public Class NewGameTests
 
     <Fact>
     Public Sub NewGameShowsTheStartRoom()
-        Dim frm As frmMain
-        Dim objDialogs As New Dialogs(Dialogs.Entry(""), Dialogs.Entry("Tester"))
-        frm = New frmMain
-        frm.INITIALDATA()
-        frm.NEWGAME()
-        frm.UPDATEDISPLAY()
+        Dim frm As New frmMain
+        Dim objDialogs As New Dialogs(Dialogs.Title(1), Dialogs.Entry(""), Dialogs.Entry("Tester"))
+        frm.Show()
         objDialogs.Dispose()
-        Assert.Equal({"frmEntry", "frmEntry", "frmMessage", "frmMessage"}, objDialogs.Shown.ToArray())
+        Assert.Equal({"frmTitle", "frmEntry", "frmEntry", "frmMessage", "frmMessage"}, objDialogs.Shown.ToArray())
         Assert.Equal("Tester", frm.lblName.Text)
         Assert.Equal("Inside the plane", frm.lblDesc.Text)
         Assert.Contains("Obvious Exits:", frm.rtxtDesc.Text)
