@@ -347,7 +347,7 @@ Partial Public Class frmMain
                     paintHOF2(vintPlayerScoreIndex) = paintHOF2(vintPlayerScoreIndex + 1)
                     paintHOF3(vintPlayerScoreIndex) = paintHOF3(vintPlayerScoreIndex + 1)
                     paintHOF4(vintPlayerScoreIndex) = paintHOF4(vintPlayerScoreIndex + 1)
-                    For n = vintScoreFlag + 1 To 4
+                    For n = vintPlayerScoreIndex + 1 To 4
                         pastrHOF(n) = pastrHOF(n + 1)
                         pastrHOFRank(n) = pastrHOFRank(n + 1)
                         paintHOF(n) = paintHOF(n + 1)

@@ -29,7 +29,7 @@ Partial Public Class frmMain
         x.filetoopen = pstrFilename
         x.filetosave = strLoad
         x.password = _
-            "<file-password>"
+            "Y7956895"
         Dim results As StringBuilder
         results = x.cryptIt()
         Try

@@ -178,8 +178,8 @@ Public Class frmTrader
                 If paintPlayer(5) < decInflation * (paintItemCoin(intItemNumber)) Then
                     frmC = New frmMessage
 
-                    frmC.lblTitle.Text = "Insufficient Gold Coins!"
-                    frmC.lblMessage.Text = "You have not enough gold coins to buy the selected Item !"
+                    pstrMtitle = "Insufficient Gold Coins!"
+                    pstrDisplay = "You have not enough gold coins to buy the selected Item !"
                     frmC.ShowDialog()
                     Exit Sub
                 End If
@@ -188,8 +188,8 @@ Public Class frmTrader
                 ' check keeps the slot search below within slot 30.
                 If paintPlayer(30) <> Nothing Then
                     frmB = New frmMessage
-                    frmB.lblTitle.Text = "INVENTORY LIMITS"
-                    frmB.lblMessage.Text = "Your inventory holding limits are reached!"
+                    pstrMtitle = "INVENTORY LIMITS"
+                    pstrDisplay = "Your inventory holding limits are reached!"
                     frmB.ShowDialog()
                     Exit Sub
                 End If
@@ -213,16 +213,16 @@ Public Class frmTrader
                     strMessage &= "After this buy, you are currently holding maximum limits of your inventory."
                 End If
                 Dim frmBuyMessage As New frmMessage
-                frmBuyMessage.lblTitle.Text = "BUY"
-                frmBuyMessage.lblMessage.Text = strMessage
+                pstrMtitle = "BUY"
+                pstrDisplay = strMessage
                 frmBuyMessage.ShowDialog()
             Case "SELL"
                 btnConfirm.Visible = False
                 Dim strMess As String
                 strMess = "You sold " & lblItem.Text & " " & lblCoin.Text
                 Dim frmSellMessage As New frmMessage
-                frmSellMessage.lblTitle.Text = "SELL"
-                frmSellMessage.lblMessage.Text = strMess
+                pstrMtitle = "SELL"
+                pstrDisplay = strMess
                 frmSellMessage.ShowDialog()
 
                 paintPlayer(5) += 0.3 * paintItemCoin(intItemNumber)

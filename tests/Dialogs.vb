@@ -11,6 +11,8 @@ Public Class Dialogs
     Private ReadOnly mqueAnswers As New Queue(Of Action(Of Form))
     Private ReadOnly mlstSeen As New List(Of Form)
     Public ReadOnly Shown As New List(Of String)
+    ''' <summary>The title and text of each message read.</summary>
+    Public ReadOnly Messages As New List(Of String)
 
     Public Sub New(ByVal ParamArray vaAnswers() As Action(Of Form))
         For Each objAnswer As Action(Of Form) In vaAnswers
@@ -35,9 +37,12 @@ Public Class Dialogs
             If TypeOf frm Is frmBattle Then
                 Continue For
             ElseIf TypeOf frm Is frmMessage Then
+                Messages.Add(CType(frm, frmMessage).lblTitle.Text & ": " & CType(frm, frmMessage).lblMessage.Text)
                 CType(frm, frmMessage).Button1.PerformClick()
             ElseIf mqueAnswers.Count > 0 Then
-                mqueAnswers.Dequeue()(frm)
+                ' Run after this tick, so that the dialogs an answer opens are answered too.
+                Dim objAnswer As Action(Of Form) = mqueAnswers.Dequeue()
+                frm.BeginInvoke(New Action(Sub() objAnswer(frm)))
             ElseIf frm.AcceptButton IsNot Nothing Then
                 frm.AcceptButton.PerformClick()
             Else
@@ -75,6 +80,23 @@ Public Class Dialogs
                    CType(frm, frmEntry2).lstItem.SelectedIndex = vintIndex
                    CType(frm, frmEntry2).btnOK.PerformClick()
                End Sub
+    End Function
+
+    ''' <summary>An answer that presses the button of that text (a message box's Yes or No).</summary>
+    Public Shared Function Press(ByVal vstrText As String) As Action(Of Form)
+        Return Sub(frm As Form) FindAll(frm).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = vstrText).PerformClick()
+    End Function
+
+    ''' <summary>An answer that types a file name into the open-file dialog and opens it.</summary>
+    Public Shared Function OpenFile(ByVal vstrName As String) As Action(Of Form)
+        Return Sub(frm As Form)
+                   FindAll(frm).Where(Function(c) c.GetType Is GetType(ComboBox)).Last().Text = vstrName
+                   Press("Open")(frm)
+               End Sub
+    End Function
+
+    Private Shared Function FindAll(ByVal ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(FindAll(c)))
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
