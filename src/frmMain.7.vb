@@ -146,6 +146,7 @@ Partial Public Class frmMain
 						paintDOWN(1, 50) = 25
 						paintUP(1, 59) = 25
 					End If
+					blnDone = True
 					
 					
 					
@@ -501,6 +502,7 @@ Partial Public Class frmMain
 					
 					' Turns the opened door (5) back into the closed door (4).
 					REPLACEDOOR(4)
+					blnDone = True
 					
 					
 					
@@ -516,6 +518,7 @@ Partial Public Class frmMain
 						paintDOWN(1, 50) = 24
 						paintUP(1, 59) = 24
 					End If
+					blnDone = True
 					
 					
 					
@@ -529,6 +532,7 @@ Partial Public Class frmMain
 					Call SOUND.WAV("CloseDoorW", 0)
 					If paintPlayer(14) = 61 Then paintRoomDesc2(1, 61) = 548
 					REPLACEDOOR(29)
+					blnDone = True
 					
 					
 			End Select

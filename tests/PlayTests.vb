@@ -162,6 +162,7 @@ Public Class PlayTests
         End Using
         Assert.Equal(4, paintSouth(1, 29))
         Assert.Equal(4, paintNorth(1, 38))
+        Assert.Contains("South:Metal door", frm.lstExamine.Items.Cast(Of String))
     End Sub
 
     <Fact>
@@ -181,6 +182,7 @@ Public Class PlayTests
         Assert.Equal(29, paintWest(1, 61))
         Assert.Equal(29, paintEast(1, 60))
         Assert.Equal(548, paintRoomDesc2(1, 61))
+        Assert.Contains("West:Wood door", frm.lstExamine.Items.Cast(Of String))
     End Sub
 
     <Fact>
@@ -193,11 +195,13 @@ Public Class PlayTests
         End Using
         Assert.Equal(24, paintDOWN(1, 50))
         Assert.Equal(24, paintUP(1, 59))
+        Assert.Contains("Down:Trapdoor", frm.lstExamine.Items.Cast(Of String))
         frm.PROCESSCOMMAND("DOWN")
         Assert.Equal(50L, paintPlayer(14))
         Using New Dialogs(Dialogs.Pick(1))
             frm.OPENOBJ()
         End Using
+        Assert.Contains("Down:Trapdoor (opened)", frm.lstExamine.Items.Cast(Of String))
         frm.PROCESSCOMMAND("DOWN")
         Assert.Equal(59L, paintPlayer(14))
     End Sub
