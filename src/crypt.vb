@@ -56,7 +56,7 @@ Public Class crypt
       Dim lngtotalbytes As Long
 
       Dim lngfilelength As Long
-      lngtotalbytes = 8
+      lngtotalbytes = 0
 
       Dim FromFS As New FileStream(pfname, FileMode.Open, FileAccess.Read)
       Dim ToFS As New FileStream(efname, FileMode.OpenOrCreate, FileAccess.Write)
@@ -103,6 +103,9 @@ Public Class crypt
         End If
       Catch ex As Exception
         MsgBox("Invalid file detected. Please reinstall completely to avoid data corruption.")
+      Finally
+        FromFS.Close()
+        ToFS.Close()
       End Try
 
     End Function

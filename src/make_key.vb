@@ -10,7 +10,7 @@ Public Class make_key
         kpassword = TheirPassword
     End Sub
     Public Function MakeKey()
-        Dim bpass(7) As Byte
+        Dim bpass(Math.Max(7, kpassword.Length - 1)) As Byte
 
         'convert password to byte() -> bpass
         Dim eobj As New ASCIIEncoding
@@ -31,7 +31,7 @@ Public Class make_key
 
     End Function
     Public Function Create()
-        Dim bpass(7) As Byte
+        Dim bpass(Math.Max(7, kpassword.Length - 1)) As Byte
 
         'convert password to byte() -> bpass
         Dim eobj As New ASCIIEncoding
@@ -40,7 +40,7 @@ Public Class make_key
         'compute 160-bit hash
         Dim SHAobj As New SHA1CryptoServiceProvider
         Dim tempbytes(7) As Byte
-        SHAobj.ComputeHash(bpass)
+        Array.Copy(SHAobj.ComputeHash(bpass), tempbytes, 8)
 
         Return tempbytes
 

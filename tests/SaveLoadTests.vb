@@ -41,6 +41,28 @@ Public Class SaveLoadTests
     End Sub
 
     <Fact>
+    Public Sub CryptGivesBackEveryByteOfShortAndOddSizedFilesAndTakesLongPasswords()
+        For Each intLength As Integer In {5, 4100}
+            Dim abytPlain(intLength - 1) As Byte
+            Call New Random(intLength).NextBytes(abytPlain)
+            File.WriteAllBytes("Plain.tmp", abytPlain)
+            For Each strWay As String In {"encrypt", "decrypt"}
+                Dim objCrypt As New crypt(strWay)
+                objCrypt.filetoopen = If(strWay = "encrypt", "Plain.tmp", "Cipher.tmp")
+                objCrypt.filetosave = If(strWay = "encrypt", "Cipher.tmp", "Back.tmp")
+                objCrypt.password = "Y7956895"
+                Using New Dialogs()
+                    objCrypt.cryptIt()
+                End Using
+            Next
+            Assert.Equal(abytPlain, File.ReadAllBytes("Back.tmp"))
+        Next
+        Dim objKey As New make_key("Y7956895 and more")
+        Assert.NotEqual(New make_key("Y7956895").MakeKey(), objKey.MakeKey())
+        Assert.Equal(objKey.MakeKey(), objKey.Create())
+    End Sub
+
+    <Fact>
     Public Sub LoadGameButtonRestoresTheSavedGame()
         Dim frm As frmMain = SavedGame("Loader")
         MoveTo(frm, 20)
