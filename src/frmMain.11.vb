@@ -225,8 +225,8 @@ Partial Public Class frmMain
                     Dim objRandomMon2 As New Random
                     Dim intRandomMon2 As Integer
                     intRandomMon2 = objRandomMon.Next()
-                    Select Case paintPlayer(2)
-                        Case -84950
+                    Select Case paintPlayer(15)
+                        Case 1
                             intMonNum = 30 + objRandomMon.Next(105)
                     End Select
 

@@ -49,7 +49,7 @@ Partial Public Class frmMain
 
             Case 510 'Red
                 ADDITEM(100, 2) 'Pistol
-                paintSpecial(9) = 4 'pistol has 4 bullets
+                paintSpecial(9) = 2 'pistol has 4 bullets
                 ADDITEM(206, 2) 'Baggage tags belong to the cold darkness spirit
                 REPLACEEXAM(2, 510, 511)
                 SOUND.WAV("Found")
@@ -356,13 +356,13 @@ Partial Public Class frmMain
         Select Case paintExmitem(vintIndex)
 
             Case 100 'Examine pistol
-                ' Shots left are 6 minus paintSpecial(9); with the 4 stored when the pistol is
-                ' found, this reports 2.
+                ' Shots left are 6 minus paintSpecial(9); with the 2 stored when the pistol is
+                ' found, this reports 4.
                 txtEvent.Text += "The short gun has " & CStr(6 - paintSpecial(9)) & " shots left." & vbCrLf
 
             Case 107 'Examine bolt rifle
                 ' Shots left are 8 minus paintSpecial(8), e.g. 3 stored gives 5 more shots.
-                txtEvent.Text += "The rifle can be used for " & CStr(8 - paintSpecial(8)) & " more shots."
+                txtEvent.Text += "The rifle can be used for " & CStr(8 - paintSpecial(8)) & " more shots." & vbCrLf
 
             Case 209 'Missing passenger-RED
                 REPLACEINVENTORY(209, 210)

@@ -14,6 +14,7 @@ Partial Public Class frmMain
         ' game plays at a time.
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             Application.Exit()
+            If pblnExit Then Exit Sub
         End If
         ' The form stays hidden while the modal title screen and the data loading run, and is
         ' shown only once the display is filled.
@@ -325,6 +326,18 @@ Partial Public Class frmMain
 
             Case 1
                 strSQL = "SELECT * FROM RMDESCL1"
+            Case 2
+                strSQL = "SELECT * FROM RMDESCL2"
+            Case 3
+                strSQL = "SELECT * FROM RMDESCL3"
+            Case 4
+                strSQL = "SELECT * FROM RMDESCL4"
+            Case 5
+                strSQL = "SELECT * FROM RMDESCL5"
+            Case 6
+                strSQL = "SELECT * FROM RMDESCL6"
+            Case 7
+                strSQL = "SELECT * FROM RMDESCL7"
 
         End Select
 
@@ -345,6 +358,18 @@ Partial Public Class frmMain
 
             Case 1
                 strSQL = "SELECT * FROM OPTIONL1"
+            Case 2
+                strSQL = "SELECT * FROM OPTIONL2"
+            Case 3
+                strSQL = "SELECT * FROM OPTIONL3"
+            Case 4
+                strSQL = "SELECT * FROM OPTIONL4"
+            Case 5
+                strSQL = "SELECT * FROM OPTIONL5"
+            Case 6
+                strSQL = "SELECT * FROM OPTIONL6"
+            Case 7
+                strSQL = "SELECT * FROM OPTIONL7"
 
         End Select
 

@@ -113,7 +113,7 @@ Public Class frmTrader
         lblItem.Text = pastrItem(intItemNumber)
 
         If lblStatus.Text = "BUY" Then
-            lblCoin.Text = "at " & decInflation * paintItemCoin(intItemNumber).ToString("N0") & " Gold Coins"
+            lblCoin.Text = "at " & (decInflation * paintItemCoin(intItemNumber)).ToString("N0") & " Gold Coins"
 
             lblDesc.Text = pastrItemExam(intItemNumber)
         Else
@@ -225,7 +225,7 @@ Public Class frmTrader
                 pstrDisplay = strMess
                 frmSellMessage.ShowDialog()
 
-                paintPlayer(5) += 0.3 * paintItemCoin(intItemNumber)
+                paintPlayer(5) += 0.25 * paintItemCoin(intItemNumber)
                 lblPlayerCoin.Text = paintPlayer(5).ToString("N0")
 
                 'then, deduce the selected item

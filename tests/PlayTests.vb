@@ -76,8 +76,15 @@ Public Class PlayTests
                 If paintMon(1, 37, 1) <> 0 Then Exit For
                 frm.WANDERMONSTER(1)
             Next
+            Assert.InRange(paintMon(1, 37, 1), 1, 36)
+            paintMon(1, 37, 1) = 0
+            For n As Integer = 1 To 40
+                If paintMon(1, 37, 1) <> 0 Then Exit For
+                frm.WANDERMONSTER(2)
+            Next
         End Using
-        Assert.InRange(paintMon(1, 37, 1), 1, 36)
+        Assert.InRange(paintMon(1, 37, 1), 30, 134)
+        Assert.NotEmpty(pastrMonster(paintMon(1, 37, 1)))
     End Sub
 
     <Fact>
@@ -145,6 +152,12 @@ Public Class PlayTests
         frm.UPDATEDISPLAY()
         Click(frm.LstInventory, 0)
         Assert.Contains("A spade, good for digging.", frm.txtEvent.Text)
+        MoveTo(frm, 2)
+        Click(frm.lstExamine, frm.lstExamine.Items.IndexOf("Pilot seat"))
+        paintPlayer(21) = 100
+        frm.UPDATEDISPLAY()
+        Click(frm.lstExamine, frm.lstExamine.Items.IndexOf("Short hand gun (Inventory)"))
+        Assert.Contains("The short gun has 4 shots left.", frm.txtEvent.Text)
     End Sub
 
     <Fact>

@@ -183,6 +183,6 @@ Public Class TraderTests
             Assert.StartsWith("SELL: You sold Healing lotion at 5 Gold Coins", objDialogs.Messages(2))
         End Using
         Assert.Equal(0L, paintPlayer(20))
-        Assert.Equal("86", strCoins)
+        Assert.Equal("85", strCoins)
     End Sub
 End Class
