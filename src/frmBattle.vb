@@ -731,7 +731,7 @@ Public Class frmBattle
                 Else : mintAttack = 4
                 End If
             Case Is > 400
-                If paintPlayer(3) >= 2 And paintPlayer(3) <> 0 Then
+                If paintPlayer(3) >= 6 And paintPlayer(3) <> 0 Then
                     mintAttack = 6
                 Else : mintAttack = 5
                 End If

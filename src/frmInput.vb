@@ -56,7 +56,7 @@ Public Class frmInput
         End If
 
         ' Non-numeric text is accepted as "0", which the caller cannot tell from a cancel.
-        If IsNumeric(txtResponse.Text) = False Then
+        If mblnOut And IsNumeric(txtResponse.Text) = False Then
             txtResponse.Text = "0"
             mblnOut = True
         End If

@@ -183,7 +183,7 @@ Partial Public Class frmMain
                         Select Case paintPlayer(pintWhich + 19) - 103   'Fire ball/Hand grenade
                             Case 0
                                 txtEvent.Text &= pstrPlayername & " use the fireball spell..." & vbNewLine
-                                txtEvent.Text &= "Multiple fireballs being released and hit the " & pastrMonster(paintMon(paintPlayer(15), paintPlayer(14), mintMonSelected)) & "... (-" & 30 + (paintPlayer(13) * 3) & " MON HP)" & vbNewLine
+                                txtEvent.Text &= "Multiple fireballs being released and hit the " & pastrMonster(paintMon(paintPlayer(15), paintPlayer(14), mintMonSelected)) & "... (-" & 35 + (paintPlayer(13) * 3) & " MON HP)" & vbNewLine
                                 mintEventLine = mintEventLine + 3
                                 ' The damage applied is 35 plus three times paintPlayer(13). With
                                 ' paintPlayer(13) = 4 the monster loses 47.
@@ -193,7 +193,7 @@ Partial Public Class frmMain
                                 pblnItemUsed = True
                                 SOUND.WAV("Fire1", 0)
                             Case 1
-                                txtEvent.Text &= pstrPlayername & " toss the hand grenade to the " & pastrMonster(paintMon(paintPlayer(15), paintPlayer(14), mintMonSelected)) & "... (-100 MON HP)" & vbNewLine
+                                txtEvent.Text &= pstrPlayername & " toss the hand grenade to the " & pastrMonster(paintMon(paintPlayer(15), paintPlayer(14), mintMonSelected)) & "... (-125 MON HP)" & vbNewLine
                                 mintEventLine = mintEventLine + 2
                                 paintCMon(mintMonSelected) = paintCMon(mintMonSelected) - 125
                                 pblnItemUsed = True

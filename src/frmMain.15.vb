@@ -131,7 +131,7 @@ Partial Public Class frmMain
         paintRoomOption(paintPlayer(15), vintLoc, 4) = 0
     End Sub
     ''' <summary>
-    ''' When the ID appears more than once, the last match within slots 1 to 3 is removed. With no
+    ''' When the ID appears more than once, the last match within slots 1 to 4 is removed. With no
     ''' match nothing changes.
     ''' </summary>
     Sub REMOVEOPTIONID(ByVal vintLoc As Integer, ByVal vintOptionID As Integer)
@@ -140,7 +140,7 @@ Partial Public Class frmMain
         Dim vintIndex As Integer
         Dim vblnFound As Boolean
         vblnFound = False
-        For n = 1 To 3
+        For n = 1 To 4
             If paintRoomOption(paintPlayer(15), vintLoc, n) = vintOptionID Then
                 'Found. Remove option
                 vintIndex = n

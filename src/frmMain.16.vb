@@ -168,6 +168,7 @@ Partial Public Class frmMain
                     vintCount += 1
                 End While
                 dlg.ShowDialog()
+                dlg.Dispose()
             Case 2 ' Drop An Item
                 Dim dlg As New frmInput()
                 dlg.lblAction.Text = "DROP AN ITEM . . ."
@@ -182,6 +183,7 @@ Partial Public Class frmMain
                     vintCount += 1
                 End While
                 dlg.ShowDialog()
+                dlg.Dispose()
             Case 3 ' Use Item
                 Dim dlg As New frmInput()
                 dlg.lblAction.Text = "USE AN ITEM . . ."
@@ -194,6 +196,7 @@ Partial Public Class frmMain
                     vintCount += 1
                 End While
                 dlg.ShowDialog()
+                dlg.Dispose()
             Case 4 ' Cast spell on Monster
                 Dim dlg As New frmInput()
                 dlg.lblAction.Text = "SELECT A MONSTER TO CAST SPELL ON..."
@@ -208,6 +211,7 @@ Partial Public Class frmMain
                     vintCount += 1
                 End While
                 dlg.ShowDialog()
+                dlg.Dispose()
             Case 5
                 ' nothing.
             Case 6 ' Examine Item
@@ -219,6 +223,7 @@ Partial Public Class frmMain
                     dlg.lstItem.Items.Add(CStr(i) & " - " & lstExamine.Items(i - 1))
                 Next
                 dlg.ShowDialog()
+                dlg.Dispose()
                 ' As we will go back bycick the menu, subtract 1 from the position number as it is listed 
                 ' from the teller "actual number"
                 lstExamine.SelectedIndex = pstrResponse - 1
