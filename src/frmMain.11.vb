@@ -153,7 +153,6 @@ Partial Public Class frmMain
         Dim intMonNum As Integer
         Dim objRandom As Random
         Dim intRandom1 As Integer
-        Dim intRandom2 As Integer
         Dim frmMessage1 As frmMessage
 
 
@@ -217,7 +216,6 @@ Partial Public Class frmMain
             Case 2
                 'rnd wandering monster based on room
                 Dim objRandomMon As New Random
-                Dim intRandomMon As Integer
                 intRandom1 = objRandomMon.Next()
                 intDirect = 1 + objRandomMon.Next(100)
                 ' Appearance chance here is 45%.
@@ -247,7 +245,6 @@ Partial Public Class frmMain
             Case 3
                 ' ----- SOMETIME LEAVING THE MONSTER GREAT WANDERER
                 Dim objRandomMon As New Random
-                Dim intRandomMon As Integer
                 intRandom1 = objRandomMon.Next()
                 intDirect = 1 + objRandomMon.Next(100)
                 If intDirect <= 40 Then
@@ -333,8 +330,6 @@ Partial Public Class frmMain
         ' Save to file section
         ' Changed saving data to use crypt.class (data is encrypted)
         Dim IVR, X1, X, X2 As Integer
-        Dim yyy As Integer
-        Dim sOutput As System.Text.StringBuilder
         Dim fileToOpen As String
         Dim fileToSaveTo As String
 
@@ -451,7 +446,6 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Const appendDataFile As Boolean = False
         ' FileMode.Create truncates any leftover temporary file from an earlier save.
         Dim fsWriter As New System.IO.FileStream(fileToOpen, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
         Dim swWriter As New System.IO.StreamWriter(fsWriter)
@@ -460,7 +454,7 @@ Partial Public Class frmMain
         swWriter.Close()
         fsWriter.Close()
 
-        sOutput = cryptor.cryptIt()
+        cryptor.cryptIt()
 
         Dim file As System.IO.FileInfo
         Try

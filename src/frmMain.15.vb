@@ -434,8 +434,7 @@ Partial Public Class frmMain
             fs.Close()
         End If
         'Run
-        Dim vStringBuilder As System.Text.StringBuilder
-        vStringBuilder = c.cryptIt()
+        c.cryptIt()
         'Clean up
         'Clean dumb enrcypt file
         Dim vFile As New IO.FileInfo(paramdumbFilePathAndName)

@@ -30,8 +30,7 @@ Partial Public Class frmMain
         x.filetosave = strLoad
         x.password = _
             "Y7956895"
-        Dim results As StringBuilder
-        results = x.cryptIt()
+        x.cryptIt()
         Try
             objReader = File.OpenText(strLoad) ' Load of the previously saved file
 
