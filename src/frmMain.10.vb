@@ -586,18 +586,18 @@ Partial Public Class frmMain
                                             txtEvent.Text &= "The crystal ball shows nothing at this moment." & vbNewLine
                                         End If
                                     Case 57
-                                        ' pblnNibiru_radar starts False and is set if either 515
+                                        ' pblnStoneHidden starts False and is set if either 515
                                         ' or 516 is present.
-                                        Dim pblnNibiru_radar As Boolean
+                                        Dim pblnStoneHidden As Boolean
                                         Call CHKEXMID(57, 515)
                                         If pblnOption Then
-                                            pblnNibiru_radar = True
+                                            pblnStoneHidden = True
                                         End If
                                         Call CHKEXMID(57, 516)
                                         If pblnOption Then
-                                            pblnNibiru_radar = True
+                                            pblnStoneHidden = True
                                         End If
-                                        If pblnNibiru_radar Then
+                                        If pblnStoneHidden Then
                                             txtEvent.Text &= "The crystal ball shows a magnetic stone glowing beneath one of the standing stones." & vbNewLine
                                         Else
                                             txtEvent.Text &= "The crystal ball shows nothing at this moment." & vbNewLine
